@@ -177,7 +177,8 @@ Public Class PopupPanel
                 End If
 
                 If (pagePopup) Then 'Если окрыта все закрытие уходит в низ
-                    pageMy.m_PopupPanelPage.SendToBack()
+                    ' In front, so that Fill lays the open page out after the bottom captions.
+                    pageMy.m_PopupPanelPage.BringToFront()
                     pageMy.SendToBack()
 
                     'Перестановка
