@@ -83,10 +83,11 @@ Public Class PopupPanelTests
         Assert.Equal({False, False, False, False}, Opened())
         AssertStacked(Caption(1), Caption(2), Caption(3), Caption(4))
 
+        Caption(2).PerformClick()
         Press("btnChangeMode")
         Assert.False(m_Panel.RadioButtonMode)
         Assert.True(m_Panel.AutoScroll)
-        For number = 1 To 4
+        For Each number In {1, 3, 4}
             Caption(number).PerformClick()
         Next
         AssertStacked(Caption(1), Page(1), Caption(2), Page(2), Caption(3), Page(3), Caption(4), Page(4))
