@@ -71,7 +71,7 @@ Public Class PopupPanel
             If (m_CaptionBackColor = value) Then Return
 
             m_CaptionBackColor = value
-            RefresButtonStyle()
+            RefreshButtonStyle()
         End Set
     End Property
 
@@ -91,7 +91,7 @@ Public Class PopupPanel
             If (m_CaptionBackground Is value) Then Return
 
             m_CaptionBackground = value
-            RefresButtonStyle()
+            RefreshButtonStyle()
         End Set
     End Property
 
@@ -99,7 +99,7 @@ Public Class PopupPanel
     ''' Обновление стилей отображения заголовков
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub RefresButtonStyle()
+    Private Sub RefreshButtonStyle()
         Dim pageMy As PopupPanelButton
         'Обновление стилей
         For Each pageMy In m_Pages
