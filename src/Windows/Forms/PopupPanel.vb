@@ -4,12 +4,12 @@ Public Class PopupPanel
 
     ''' <summary>
     ''' Starts True. A mode set before Initialize only records the mode and AutoScroll, because
-    ''' m_Pages is still empty.
+    ''' m_Captions is still empty.
     ''' </summary>
     Private m_OnePageMode As Boolean = True 'Режим радиобаттонов
     Private m_CaptionBackColor As Color
     Private m_CaptionBackground As Image
-    Private m_Pages As New List(Of PopupPanelButton)
+    Private m_Captions As New List(Of PopupPanelButton)
 
 #Region " СВОЙСТВА "
 
@@ -35,23 +35,23 @@ Public Class PopupPanel
             ' mode the open page fills the leftover space.
             Me.AutoScroll = Not m_OnePageMode
 
-            Dim pageMy As PopupPanelButton
+            Dim caption As PopupPanelButton
             'Изменение режима вида форм в панели
-            For Each pageMy In m_Pages
+            For Each caption In m_Captions
                 ' Switching to one-page mode hides every page, and none is open until a caption is
                 ' clicked.
                 If (m_OnePageMode) Then
-                    pageMy.Dock = DockStyle.Top
-                    pageMy.m_PopupPanelPage.Dock = DockStyle.Fill
-                    pageMy.m_PopupPanelPage.Visible = False
+                    caption.Dock = DockStyle.Top
+                    caption.m_PopupPanelPage.Dock = DockStyle.Fill
+                    caption.m_PopupPanelPage.Visible = False
                 Else
-                    pageMy.Dock = DockStyle.Top
-                    pageMy.m_PopupPanelPage.Dock = DockStyle.Top
+                    caption.Dock = DockStyle.Top
+                    caption.m_PopupPanelPage.Dock = DockStyle.Top
 
                     ' Page first, then caption, so the caption ends last in z-order, is docked
                     ' first and sits right above its page.
-                    pageMy.m_PopupPanelPage.SendToBack()
-                    pageMy.SendToBack()
+                    caption.m_PopupPanelPage.SendToBack()
+                    caption.SendToBack()
                 End If
             Next
         End Set
@@ -100,10 +100,10 @@ Public Class PopupPanel
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub RefreshButtonStyle()
-        Dim pageMy As PopupPanelButton
+        Dim caption As PopupPanelButton
         'Обновление стилей
-        For Each pageMy In m_Pages
-            pageMy.RefreshStyle()
+        For Each caption In m_Captions
+            caption.RefreshStyle()
         Next
     End Sub
 
@@ -113,37 +113,37 @@ Public Class PopupPanel
     ''' <remarks></remarks>
     Public Sub Initialize()
         ' Captions are already built, and a second pass would add duplicates.
-        If (m_Pages.Count > 0) Then Return '-- Есть загруженные страницы - выходим
+        If (m_Captions.Count > 0) Then Return '-- Есть загруженные страницы - выходим
 
         With Me.Controls
             If (.Count <= 0) Then Return '-- нет форм не чего делать не надо, выходим
 
             ' Snapshot the controls first, because the loop adds captions to the same collection.
-            Dim my(.Count - 1) As System.Windows.Forms.Control
-            .CopyTo(my, 0)
+            Dim children(.Count - 1) As System.Windows.Forms.Control
+            .CopyTo(children, 0)
 
-            Dim page As PopupPanelButton
+            Dim caption As PopupPanelButton
             Dim myHendler As New System.EventHandler(AddressOf btnCaptions_Click)
 
-            For Each cont As System.Windows.Forms.Control In my
+            For Each cont As System.Windows.Forms.Control In children
                 If (TypeOf cont Is PopupPanelPage) Then
-                    page = New PopupPanelButton(CType(cont, PopupPanelPage))
-                    AddHandler page.Click, myHendler
-                    page.Dock = DockStyle.Top
-                    .Add(page)
+                    caption = New PopupPanelButton(CType(cont, PopupPanelPage))
+                    AddHandler caption.Click, myHendler
+                    caption.Dock = DockStyle.Top
+                    .Add(caption)
                     ' One index behind its page, so Top docking lays the caption out directly
                     ' above the page.
-                    .SetChildIndex(page, .IndexOf(cont) + 1)
+                    .SetChildIndex(caption, .IndexOf(cont) + 1)
                     ' Only after Add, since RefreshStyle does nothing until the caption has a
                     ' PopupPanel parent.
-                    page.RefreshStyle()
+                    caption.RefreshStyle()
 
                     If (m_OnePageMode) Then
                         cont.Dock = DockStyle.Fill
                         cont.Visible = False
                     End If
 
-                    m_Pages.Add(page)
+                    m_Captions.Add(caption)
                 End If
             Next
         End With
@@ -159,44 +159,44 @@ Public Class PopupPanel
         If (sender Is Nothing) Then Return
         '-- Один режим - Открыта только одна страница *****************
         If (m_OnePageMode) Then
-            Dim pageMy As PopupPanelButton
+            Dim caption As PopupPanelButton
             Dim pagePopup As Boolean = False
 
             ' Captions up to and including the clicked one stack at the top and the rest at the
             ' bottom, so the open page fills the space between them. Clicking the open caption
             ' keeps it open.
-            For Each pageMy In m_Pages
+            For Each caption In m_Captions
                 'Проверка кнопки
-                If (Not pagePopup AndAlso pageMy Is sender) Then
+                If (Not pagePopup AndAlso caption Is sender) Then
                     'Открытие страницы
                     pagePopup = True
-                    pageMy.m_PopupPanelPage.Visible = True
+                    caption.m_PopupPanelPage.Visible = True
                 Else
                     'Закрытие страницы
-                    pageMy.m_PopupPanelPage.Visible = False
+                    caption.m_PopupPanelPage.Visible = False
                 End If
 
                 If (pagePopup) Then 'Если окрыта все закрытие уходит в низ
                     ' In front, so that Fill lays the open page out after the bottom captions.
-                    pageMy.m_PopupPanelPage.BringToFront()
-                    pageMy.SendToBack()
+                    caption.m_PopupPanelPage.BringToFront()
+                    caption.SendToBack()
 
                     'Перестановка
-                    pageMy.Dock = DockStyle.Top
+                    caption.Dock = DockStyle.Top
                 Else
-                    pageMy.BringToFront()
-                    pageMy.m_PopupPanelPage.BringToFront()
+                    caption.BringToFront()
+                    caption.m_PopupPanelPage.BringToFront()
 
                     'Перестановка
-                    pageMy.Dock = DockStyle.Bottom
+                    caption.Dock = DockStyle.Bottom
                 End If
             Next
         Else
             ' Multi-page mode toggles only the clicked page, and the other pages keep their state.
-            Dim page As PopupPanelButton = TryCast(sender, PopupPanelButton)
-            If (page Is Nothing) Then Return
+            Dim caption As PopupPanelButton = TryCast(sender, PopupPanelButton)
+            If (caption Is Nothing) Then Return
             '-- допускается открытие любого количества страниц
-            page.m_PopupPanelPage.Visible = Not page.m_PopupPanelPage.Visible
+            caption.m_PopupPanelPage.Visible = Not caption.m_PopupPanelPage.Visible
         End If
     End Sub
 
@@ -248,16 +248,16 @@ Public Class PopupPanel
 
         'Обновление стилей отображения
         Friend Sub RefreshStyle()
-            Dim ParentPanelPopup As PopupPanel = TryCast(Me.Parent, PopupPanel)
+            Dim parentPanel As PopupPanel = TryCast(Me.Parent, PopupPanel)
 
-            If (ParentPanelPopup IsNot Nothing) Then
+            If (parentPanel IsNot Nothing) Then
 
                 'Можно настраивать через стили
                 Me.UseVisualStyleBackColor = False
                 Me.FlatStyle = FlatStyle.Flat
 
-                Me.BackColor = ParentPanelPopup.m_CaptionBackColor
-                Me.BackgroundImage = ParentPanelPopup.m_CaptionBackground
+                Me.BackColor = parentPanel.m_CaptionBackColor
+                Me.BackgroundImage = parentPanel.m_CaptionBackground
             End If
         End Sub
     End Class
