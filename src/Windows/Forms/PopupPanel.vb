@@ -123,12 +123,11 @@ Public Class PopupPanel
             .CopyTo(children, 0)
 
             Dim caption As PopupPanelButton
-            Dim myHendler As New System.EventHandler(AddressOf btnCaptions_Click)
 
             For Each cont As System.Windows.Forms.Control In children
                 If (TypeOf cont Is PopupPanelPage) Then
                     caption = New PopupPanelButton(CType(cont, PopupPanelPage))
-                    AddHandler caption.Click, myHendler
+                    AddHandler caption.Click, AddressOf btnCaptions_Click
                     caption.Dock = DockStyle.Top
                     .Add(caption)
                     ' One index behind its page, so Top docking lays the caption out directly
